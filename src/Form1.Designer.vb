@@ -179,7 +179,7 @@ Partial Class Form1
         Me.LinkLabel1.TabIndex = 1
         Me.LinkLabel1.TabStop = True
         Me.LinkLabel1.Text = "Prior Song"
-        Me.LinkLabel1.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.LinkLabel1.TextAlign = System.Drawing.ContentAlignment.TopLeft
         '
         'LinkLabel2
         '
@@ -193,7 +193,7 @@ Partial Class Form1
         Me.LinkLabel2.TabIndex = 2
         Me.LinkLabel2.TabStop = True
         Me.LinkLabel2.Text = "Next Song"
-        Me.LinkLabel2.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.LinkLabel2.TextAlign = System.Drawing.ContentAlignment.TopLeft
         '
         'lblTitle
         '
@@ -220,7 +220,7 @@ Partial Class Form1
         Me.LinkLabel3.TabIndex = 4
         Me.LinkLabel3.TabStop = True
         Me.LinkLabel3.Text = "Quieter"
-        Me.LinkLabel3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.LinkLabel3.TextAlign = System.Drawing.ContentAlignment.TopLeft
         '
         'LinkLabel4
         '
@@ -247,7 +247,7 @@ Partial Class Form1
         Me.LinkLabel5.TabIndex = 6
         Me.LinkLabel5.TabStop = True
         Me.LinkLabel5.Text = "Play"
-        Me.LinkLabel5.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.LinkLabel5.TextAlign = System.Drawing.ContentAlignment.TopLeft
         '
         'LinkLabel6
         '
@@ -261,7 +261,7 @@ Partial Class Form1
         Me.LinkLabel6.TabIndex = 7
         Me.LinkLabel6.TabStop = True
         Me.LinkLabel6.Text = "Stop"
-        Me.LinkLabel6.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.LinkLabel6.TextAlign = System.Drawing.ContentAlignment.TopLeft
         '
         'ProgressBar1
         '
@@ -308,7 +308,7 @@ Partial Class Form1
         Me.Controls.Add(Me.LinkLabel1)
         Me.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ForeColor = System.Drawing.Color.Black
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.SizableToolWindow
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Sizable
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
         Me.Menu = Me.MainMenu1

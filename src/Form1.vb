@@ -35,6 +35,31 @@ Public Class Form1
     Dim firstColor As Color
     Dim secondColor As Color
 
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        'Add any initialization after the InitializeComponent() call
+        SongPlayer = New MidiPlayer(Me)
+
+        ' Each song is kept as "<StartupPath>\Songs\<file name>", the form StartSong turns into a
+        ' title; the playlist shows the file names in the same order.
+        Dim files() As String = Directory.GetFiles(Application.StartupPath & "\Songs", "*.mid")
+        Array.Sort(files)
+        ReDim Songs(files.Length - 1)
+        For i As Integer = 0 To files.Length - 1
+            Songs(i) = Application.StartupPath & "\Songs\" & Path.GetFileName(files(i))
+            cmboSongs.Items.Add(Path.GetFileName(files(i)))
+        Next
+
+        imgCross = New System.Resources.ResourceManager(GetType(Form1)).GetObject("imgCross")
+
+        LoadOptions()
+        SoundVol = 0
+    End Sub
+
     Public Property SoundVol() As Integer
         Get
             Return _SoundVol
