@@ -138,7 +138,7 @@ Public Class Form1
         If Repeat Then
             StartSong()
         Else
-            If RepeatAll Then
+            If RepeatAll Or Shuffle Then
                 If Shuffle Then
                     Randomize()
                     ' Rnd is in [0, 1) and CInt rounds, so the index falls in 0..Count-1. With 10
@@ -336,12 +336,13 @@ Public Class Form1
 
         If Shuffle Then
 
-            ' Jumps forward 0 to 20 places. If that passes the end, the offset itself becomes the
-            ' index: with 50 songs at index 45, a jump of 12 lands on 12.
+            ' Jumps forward 0 to 20 places. If that passes the end, the offset, wrapped to the list's
+            ' length, becomes the index: with 50 songs at index 45, a jump of 12 lands on 12; with 3
+            ' songs, on 0.
             Dim newindex As Integer = 20 * Rnd()
             If cmboSongs.SelectedIndex + newindex > cmboSongs.Items.Count - 1 Then
 
-                cmboSongs.SelectedIndex = newindex
+                cmboSongs.SelectedIndex = newindex Mod cmboSongs.Items.Count
             Else
                 cmboSongs.SelectedIndex += newindex
             End If
@@ -361,12 +362,13 @@ Public Class Form1
 
         If Shuffle Then
 
-            ' Jumps back 0 to 20 places, counting from the end when it would go below zero: with
-            ' 50 songs at index 3, a jump of 7 lands on 42.
+            ' Jumps back 0 to 20 places, counting from the end, wrapped to the list's length, when
+            ' it would go below zero: with 50 songs at index 3, a jump of 7 lands on 42; with 3
+            ' songs, a jump of 12 lands on 2.
             Dim newindex As Integer = 20 * Rnd()
             If (cmboSongs.SelectedIndex - newindex) < 0 Then
 
-                cmboSongs.SelectedIndex = cmboSongs.Items.Count - 1 - newindex
+                cmboSongs.SelectedIndex = cmboSongs.Items.Count - 1 - newindex Mod cmboSongs.Items.Count
             Else
                 cmboSongs.SelectedIndex -= newindex
             End If
