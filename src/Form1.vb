@@ -281,8 +281,8 @@ Public Class Form1
 
         ' For example, "<StartupPath>\Songs\Amazing_Grace.mid" becomes "Amazing Grace".
         SongTitle = Songs(SongIndex)
-        SongTitle = SongTitle.Replace("_", " ")
         SongTitle = SongTitle.Replace(Application.StartupPath & "\Songs\", "")
+        SongTitle = SongTitle.Replace("_", " ")
         SongTitle = SongTitle.Replace(".mid", "")
         SongTitle = SongTitle.Replace(".MID", "")
         SongTitle = SongTitle.Replace(".Mid", "")
