@@ -30,7 +30,7 @@ Partial Class frmAbout
         'Label1
         '
         Me.Label1.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label1.Location = New System.Drawing.Point(8, 16)
+        Me.Label1.Location = New System.Drawing.Point(8, 8)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(184, 24)
         Me.Label1.TabIndex = 0
@@ -43,7 +43,7 @@ Partial Class frmAbout
         Me.Button1.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Button1.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button1.ForeColor = System.Drawing.Color.Black
-        Me.Button1.Location = New System.Drawing.Point(62, 56)
+        Me.Button1.Location = New System.Drawing.Point(62, 40)
         Me.Button1.Name = "Button1"
         Me.Button1.TabIndex = 1
         Me.Button1.Text = "Okay"
@@ -52,7 +52,7 @@ Partial Class frmAbout
         '
         Me.AcceptButton = Me.Button1
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
-        Me.ClientSize = New System.Drawing.Size(200, 96)
+        Me.ClientSize = New System.Drawing.Size(200, 88)
         Me.ControlBox = False
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.Label1)
