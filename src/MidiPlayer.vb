@@ -56,6 +56,8 @@ Public Class MidiPlayer
     End Sub
 
     Public Shared Sub Init()
+        ' The performance of an earlier Init is closed down, so its audio is released.
+        If Not IsNothing(oDMPerf) Then oDMPerf.CloseDown()
         oDX = New DxVBLibA.DirectX8Class
         oDMPerf = oDX.DirectMusicPerformanceCreate
         oDMLoader = oDX.DirectMusicLoaderCreate

@@ -1,6 +1,6 @@
 ' Stand-in for DirectX 8's DirectMusic (the DxVBLibA type library), for machines without it.
 ' It makes no sound: LoadSegment reads the Standard MIDI File for its playing time, and a
-' performance prints one line for each play, stop and volume change.
+' performance prints one line for each play, stop, volume change and close down.
 
 Public Enum CONST_DMUS_SEGF_FLAGS
     DMUS_SEGF_DEFAULT = &H4000
@@ -98,6 +98,11 @@ Public Class DirectMusicPerformance8
     Public Sub StopEx(ByVal segment As DirectMusicSegment8, ByVal stopTime As Integer, ByVal flags As CONST_DMUS_SEGF_FLAGS)
         playing = Nothing
         Console.WriteLine("DirectMusic: stop")
+    End Sub
+
+    Public Sub CloseDown()
+        playing = Nothing
+        Console.WriteLine("DirectMusic: close down")
     End Sub
 
     Public Function IsPlaying(ByVal segment As DirectMusicSegment8, ByVal state As DirectMusicSegment8) As Boolean

@@ -98,8 +98,12 @@ Public Class JobTests
     <Fact>
     Public Sub Play_PlaysTheLastPickedSongElseTheFirst()
         Dim f As New Form1
+        Heard()
         Click(f.LinkLabel5)
-        Assert.Contains("play " & Application.StartupPath & "\Songs\Amazing_Grace.mid", Heard())
+        Dim played As String = Heard()
+        Assert.Contains("play " & Application.StartupPath & "\Songs\Amazing_Grace.mid", played)
+        ' The performance that the play replaces is closed down.
+        Assert.Contains("close down", played)
         Assert.Equal("Amazing Grace", f.lblTitle.Text)
 
         f.cmboSongs.SelectedIndex = 2
