@@ -33,6 +33,8 @@ Public Class MidiPlayer
 
     Public Shared Sub LoadSong(ByVal Filename As String)
         On Error Resume Next
+        ' A file that fails to load leaves no segment, so the song before it does not play again.
+        oDMSeg = Nothing
         oDMSeg = oDMLoader.LoadSegment(Filename)
         oDMSeg.SetStandardMidiFile()
     End Sub
