@@ -226,6 +226,8 @@ Public Class Form1
 
                     Dim tex As New System.Drawing.TextureBrush(imgCross)
                     g.FillRectangle(tex, rec)
+                    tex.Dispose()
+                    ia.Dispose()
                 End If
             End If
 
@@ -235,6 +237,7 @@ Public Class Form1
                 Color.FromArgb(100, secondColor), 45)
 
             g.FillRectangle(br, rec)
+            br.Dispose()
 
 
 
@@ -244,13 +247,17 @@ Public Class Form1
             ' Draws translucent scanlines every 4 pixels, each 2 grey levels lighter than the
             ' last: 40, 42, 44 and so on, stopping at 254.
             For i As Integer = 0 To (Me.Height - 1) Step 4
-                g.DrawLine(New Pen(Color.FromArgb(65, colorLevel, colorLevel, colorLevel)), 0, i, Width, i)
+                Dim linePen As New Pen(Color.FromArgb(65, colorLevel, colorLevel, colorLevel))
+                g.DrawLine(linePen, 0, i, Width, i)
+                linePen.Dispose()
                 If colorLevel < 253 Then
                     colorLevel += 2
                 End If
             Next
 
             e.Graphics.DrawImageUnscaled(bmp, 0, 0)
+            g.Dispose()
+            bmp.Dispose()
 
         Catch ex As Exception
         End Try

@@ -32,16 +32,21 @@ Public Class frmTheme
                                                              Color.FromArgb(100, Color.FromName(cmboSecondColor.GetItemText(cmboSecondColor.SelectedItem))), _
                                                              45)
             g.FillRectangle(lgBrush, rec)
+            lgBrush.Dispose()
             ' A translucent grey line every 4 pixels, each one 2 steps lighter and capped at 254;
             ' an 80 pixel high panel gets 20 lines, grey 40 up to 78.
             Dim ctr As Integer = 40
             For i As Integer = 0 To Panel1.Height - 1 Step 4
-                g.DrawLine(New Pen(Color.FromArgb(65, ctr, ctr, ctr)), 0, i, Panel1.Width, i)
+                Dim linePen As New Pen(Color.FromArgb(65, ctr, ctr, ctr))
+                g.DrawLine(linePen, 0, i, Panel1.Width, i)
+                linePen.Dispose()
                 If ctr < 253 Then
                     ctr += 2
                 End If
             Next
             e.Graphics.DrawImageUnscaled(b, 0, 0)
+            g.Dispose()
+            b.Dispose()
         Catch ex As Exception
         End Try
     End Sub
