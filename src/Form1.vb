@@ -531,12 +531,15 @@ Public Class Form1
 
                 ' Fields must be read in the order UpdateOptions writes them: first colour name,
                 ' topmost, wallpaper, transparent, second colour. The defaults set above stay if
-                ' the file is missing, and any value read before an exception is kept.
-                firstColor = Color.FromName(br.ReadString())
-                MenuItem5.Checked = br.ReadBoolean() 'topmost
-                MenuItem15.Checked = br.ReadBoolean() 'draw wallpaper
-                MenuItem6.Checked = br.ReadBoolean() 'transparent
-                secondColor = Color.FromName(br.ReadString())
+                ' the file is missing, and any value read before an exception is kept and applied.
+                Try
+                    firstColor = Color.FromName(br.ReadString())
+                    MenuItem5.Checked = br.ReadBoolean() 'topmost
+                    MenuItem15.Checked = br.ReadBoolean() 'draw wallpaper
+                    MenuItem6.Checked = br.ReadBoolean() 'transparent
+                    secondColor = Color.FromName(br.ReadString())
+                Catch ex As Exception
+                End Try
 
                 br.Close()
             End If
