@@ -562,8 +562,8 @@ Public Class Form1
 
         Try
             ' Create an instance of StreamWriter to create file if not there
-            Dim sr As StreamWriter = New StreamWriter(Application.StartupPath & "\config.bin")
-            Dim bw As BinaryWriter = New BinaryWriter(sr.BaseStream)
+            Dim sw As StreamWriter = New StreamWriter(Application.StartupPath & "\config.bin")
+            Dim bw As BinaryWriter = New BinaryWriter(sw.BaseStream)
 
             ' Strings are written length-prefixed and booleans as one byte each. Keep this order
             ' in step with LoadOptions.
@@ -588,24 +588,24 @@ Public Class Form1
     End Sub
     Private Sub MenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem16.Click
 
-        Dim findOK As Integer
+        Dim foundIndex As Integer
         Dim searchTerm As String
         searchTerm = InputBox("Type in a song title:", , "Amazing Grace")
 
         ' FindString matches the start of an item, ignoring case. If nothing matches, the search
         ' is retried with spaces turned into underscores to match items that keep them.
-        findOK = cmboSongs.FindString(searchTerm)
+        foundIndex = cmboSongs.FindString(searchTerm)
 
-        If findOK >= 0 Then
+        If foundIndex >= 0 Then
             ' move to found item
-            cmboSongs.SelectedIndex = findOK
+            cmboSongs.SelectedIndex = foundIndex
         Else
             searchTerm = searchTerm.Replace(" ", "_")
 
-            findOK = cmboSongs.FindString(searchTerm)
+            foundIndex = cmboSongs.FindString(searchTerm)
 
-            If findOK >= 0 Then
-                cmboSongs.SelectedIndex = findOK
+            If foundIndex >= 0 Then
+                cmboSongs.SelectedIndex = foundIndex
             Else
                 MsgBox("Not found.")
             End If

@@ -35,13 +35,13 @@ Public Class frmTheme
             lgBrush.Dispose()
             ' A translucent grey line every 4 pixels, each one 2 steps lighter and capped at 254;
             ' an 80 pixel high panel gets 20 lines, grey 40 up to 78.
-            Dim ctr As Integer = 40
+            Dim colorLevel As Integer = 40
             For i As Integer = 0 To Panel1.Height - 1 Step 4
-                Dim linePen As New Pen(Color.FromArgb(65, ctr, ctr, ctr))
+                Dim linePen As New Pen(Color.FromArgb(65, colorLevel, colorLevel, colorLevel))
                 g.DrawLine(linePen, 0, i, Panel1.Width, i)
                 linePen.Dispose()
-                If ctr < 253 Then
-                    ctr += 2
+                If colorLevel < 253 Then
+                    colorLevel += 2
                 End If
             Next
             e.Graphics.DrawImageUnscaled(b, 0, 0)
