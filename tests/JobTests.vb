@@ -1,4 +1,4 @@
-' The jobs of ../shared/JOBS.md, each through New Form1 as the program starts it. The runner
+' What the program does for its user, each through New Form1 as the program starts it. The runner
 ' sits beside the program, so Application.StartupPath holds Songs and config.bin.
 Public Class JobTests
     Implements IDisposable
