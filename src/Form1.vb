@@ -3,7 +3,6 @@ Imports System.IO
 Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
     Dim IconGFX As Bitmap
 
     Dim Songs() As String
@@ -614,7 +613,5 @@ Public Class Form1
 
 
     End Sub
-
-#End Region
 
 End Class
