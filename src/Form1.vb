@@ -67,7 +67,7 @@ Public Class Form1
             _SoundVol = Value
 
             ProgressBar1.Minimum = 0
-            ProgressBar1.Maximum = 12000 ' SoundVolMax * 2
+            ProgressBar1.Maximum = SoundVolMax * 2
             ' Maps the volume onto the bar: -6000 shows 0, 0 shows 6000 and 6000 shows 12000. The
             ' setter does not clamp, and a ProgressBar throws when Value leaves Minimum..Maximum,
             ' so callers must clamp first, as ChangeVolume does.
